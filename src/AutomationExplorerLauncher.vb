@@ -16,7 +16,7 @@ Class AutomationExplorerLauncher
         ' More than one process with the same name. Alert user that it is running:
         If (processes.Length > 1) Then
 
-            Dim Msg = New MessageBoxTimeout(processes(0).Id, 10000)
+            Dim Msg = New MessageBoxTimeout(processes.First(Function(p) p.Id <> System.Diagnostics.Process.GetCurrentProcess().Id).Id, 10000)
             Msg.StartPosition = FormStartPosition.CenterScreen
             ' Blocks until OK or the timeout closes the notice; Main then returns and the tool
             ' never starts.

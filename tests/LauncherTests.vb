@@ -20,6 +20,28 @@ Public Class LauncherTests
         Assert.InRange(showNotice(10000, True), 0, 5000)
     End Sub
 
+    <Fact>
+    Public Sub NoticeNamesTheOtherCopyEvenWhenThisOneIsListedFirst()
+        ' A copy started after this one gets a higher id, so a list in id order puts this one first.
+        Dim sName = IO.Path.GetFileNameWithoutExtension(Process.GetCurrentProcess().MainModule.ModuleName)
+        Dim sOther = IO.Path.Combine(tempFolder(), sName)
+        IO.File.Copy("/bin/sleep", sOther)
+        Dim sShown As String = Nothing
+        Using oOther = Process.Start(sOther, "60"), oTimer As New Timer With {.Interval = 100}
+            AddHandler oTimer.Tick, Sub()
+                                        For Each oMsg In Application.OpenForms.OfType(Of MessageBoxTimeout)().ToList()
+                                            oTimer.Stop()
+                                            sShown = oMsg.Controls.OfType(Of Label)().First(Function(l) l.Text.Contains("PID")).Text
+                                            oMsg.Controls.OfType(Of Button)().Single().PerformClick()
+                                        Next
+                                    End Sub
+            oTimer.Start()
+            GetType(MessageBoxTimeout).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
+            oOther.Kill()
+            Assert.EndsWith("PID: " & oOther.Id, sShown)
+        End Using
+    End Sub
+
     Private Function tempFolder() As String
         Dim sFolder = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName()) & IO.Path.DirectorySeparatorChar
         IO.Directory.CreateDirectory(sFolder)
